@@ -50,7 +50,11 @@ Public Class Form1
         If LB_Sprites.SelectedIndex <> -1 Then
             ' The saves folder under the startup path must already exist. The file is named by
             ' list index, so index 5 writes Spr5.bmp over any earlier export.
-            spr_prev.BackgroundImage.Save(Application.StartupPath & "\saves\Spr" & LB_Sprites.SelectedIndex & ".bmp")
+            ' Saved through a FileStream as BMP: Image.Save with only a file name writes the
+            ' bitmap's PNG format.
+            Using bmpFile As New IO.FileStream(Application.StartupPath & "\saves\Spr" & LB_Sprites.SelectedIndex & ".bmp", IO.FileMode.Create)
+                spr_prev.BackgroundImage.Save(bmpFile, Imaging.ImageFormat.Bmp)
+            End Using
         Else
             MsgBox("Nothing to export!")
         End If
@@ -168,7 +172,7 @@ Public Class Form1
     End Sub
 
     Private Sub C_ApplyChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_ApplyChanges.Click
-
+        SprMgr.SaveChangesToSprite()
     End Sub
 
     Private Sub TB_AnimSpeed_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_AnimSpeed.Scroll
@@ -201,11 +205,24 @@ Public Class Form1
         If LV_Sprites.SelectedItems.Count > 0 Then
             ' ListView item order is taken to match the sprite order in SprMgr.
             SprMgr.Select_Sprite(LV_Sprites.SelectedItems(0).Index, Me.spr_prev)
+            SprMgr.CurrentSprite = SprMgr.Sprite(LV_Sprites.SelectedItems(0).Index)
+            ' The list follows, so Export BMP takes the same sprite.
+            LB_Sprites.SelectedIndex = LV_Sprites.SelectedItems(0).Index
         End If
     End Sub
 
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
         SprMgr.SaveSpriteSheet()
+    End Sub
+
+    Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
+        Dim SFD As New SaveFileDialog
+        SFD.Filter = OFD.Filter
+        If SFD.ShowDialog() = DialogResult.OK Then SprMgr.SaveSpriteSheet(SFD.FileName)
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
     End Sub
     'End of Editor Subs
     Public Sub New()

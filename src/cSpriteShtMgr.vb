@@ -68,14 +68,18 @@ Public Class cSpriteShtMgr
             ' Lets the form repaint before the long decode pass.
             Application.DoEvents()
             LoadSprites()
+            ' The icon view is built anew for this sheet, now or when Icons is chosen.
+            GUIListLoaded = False
+            ReloadSprShtList()
         Else
             MsgBox("I'm sorry, Dave, I'm afraid I can't do that.")
         End If
     End Sub
-    Public Sub SaveSpriteSheet()
-        ' Only the header is written, to sprtmp.dat, and FileMode.Create overwrites any earlier
-        ' copy.
-        Dim mystr As New FileStream(Application.StartupPath + "\sprtmp.dat", FileMode.Create, FileAccess.Write, FileShare.None)
+    Public Sub SaveSpriteSheet(Optional ByVal fn As String = "")
+        ' Only the header is written, to fn or else sprtmp.dat, and FileMode.Create overwrites any
+        ' earlier copy.
+        If fn = "" Then fn = Application.StartupPath + "\sprtmp.dat"
+        Dim mystr As New FileStream(fn, FileMode.Create, FileAccess.Write, FileShare.None)
         Dim WBw As New BinaryWriter(mystr)
         WBw.Write(1111905104)
         ' ImgCount is a Short, so this writes 2 bytes, matching ReadInt16 on load.
@@ -95,6 +99,7 @@ Public Class cSpriteShtMgr
         ' The icon list is built once; later calls do nothing while GUIListLoaded stays True.
         If Not GUIListLoaded Then GUIListLoaded = True Else Exit Sub
         Form1.LV_Sprites.Clear()
+        Form1.sprite_preview.Images.Clear()
         For i = 0 To ImgCount - 1
             Application.DoEvents()
             Form1.sprite_preview.Images.Add("S" & i, LoadSprite2(i))
@@ -124,7 +129,7 @@ Public Class cSpriteShtMgr
             ' Palette entry c = y * 16 + x, so row 1 starts at entry 16.
             For y = 0 To 15
                 For x = 0 To 15
-                    Form1.PalBoxes(y, x).BackColor = Color.FromArgb(255, MyPal(c).Red, MyPal(c).Green, MyPal(c).Blue)
+                    Form1.PalBoxes(x, y).BackColor = Color.FromArgb(255, MyPal(c).Red, MyPal(c).Green, MyPal(c).Blue)
                     c += 1
                 Next
             Next
@@ -188,7 +193,7 @@ Public Class cSpriteShtMgr
         Return BIP
     End Function
     Public Sub Select_Sprite(ByVal index As Integer, ByVal topb As PictureBox)
-        Form1.Set_Animator_Width(Sprite(index).Width, Sprite(index).Height)
+        Form1.Set_Animator_Width(Sprite(index).Width - 1, Sprite(index).Height - 1)
 
         BIP = New Bitmap(Sprite(index).Width, Sprite(index).Height)
         For x = 0 To Sprite(index).Width - 1
@@ -221,5 +226,15 @@ Public Class cSpriteShtMgr
         Return PalReturn
     End Function
     Public Sub SaveChangesToSprite()
+        ' Nothing is selected yet.
+        If CurrentSprite.PixelInf Is Nothing Then Exit Sub
+        ' CurrentSprite shares its PixelInf array with the sprite it was copied from.
+        For x = 0 To CurrentSprite.Width - 1
+            For y = 0 To CurrentSprite.Height - 1
+                CurrentSprite.PixelInf(x, y) = GetPalIndexFromColor(Form1.AnimEdtor(x, y).Pic.BackColor)
+            Next
+        Next
+        Dim index = Array.FindIndex(Sprite, Function(s) s.PixelInf Is CurrentSprite.PixelInf)
+        If index <> -1 Then Form1.spr_prev.BackgroundImage = LoadSprite2(index)
     End Sub
 End Class
