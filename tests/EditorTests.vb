@@ -14,11 +14,14 @@ Public Class EditorTests
     <Fact>
     Sub ApplyWritesPaintedCellsIntoSpriteAndPreview()
         Dim form = MainForm()
+        form.TC1.SelectedIndex = 0
+        ' Apply with nothing selected does nothing.
         form.SprMgr.CurrentSprite = Nothing
+        Dim before = form.spr_prev.BackgroundImage
         form.C_ApplyChanges.PerformClick()
+        Assert.Same(before, form.spr_prev.BackgroundImage)
 
         form.SprMgr.LoadSprSht(WriteSheet(Steps, Steps))
-        form.TC1.SelectedIndex = 0
         form.LB_Sprites.SelectedIndex = 1
         ClickWith(form.PalBoxes(3, 2), MouseButtons.Left)
         ClickWith(form.PalBoxes(5, 0), MouseButtons.Right)
