@@ -205,8 +205,8 @@ Public Class Form1
         If LV_Sprites.SelectedItems.Count > 0 Then
             ' ListView item order is taken to match the sprite order in SprMgr.
             SprMgr.Select_Sprite(LV_Sprites.SelectedItems(0).Index, Me.spr_prev)
-            SprMgr.CurrentSprite = SprMgr.Sprite(LV_Sprites.SelectedItems(0).Index)
-            ' The list follows, so Export BMP takes the same sprite.
+            ' The list follows, and its handler makes this sprite the current one for Apply and
+            ' Export BMP.
             LB_Sprites.SelectedIndex = LV_Sprites.SelectedItems(0).Index
         End If
     End Sub
