@@ -173,6 +173,7 @@ Public Class Form1
 
     Private Sub C_ApplyChanges_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C_ApplyChanges.Click
         SprMgr.SaveChangesToSprite()
+        If LB_Sprites.SelectedIndex <> -1 Then spr_prev.BackgroundImage = SprMgr.LoadSprite2(LB_Sprites.SelectedIndex)
     End Sub
 
     Private Sub TB_AnimSpeed_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TB_AnimSpeed.Scroll
@@ -204,9 +205,8 @@ Public Class Form1
     Private Sub LV_Sprites_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LV_Sprites.SelectedIndexChanged
         If LV_Sprites.SelectedItems.Count > 0 Then
             ' ListView item order is taken to match the sprite order in SprMgr.
-            SprMgr.Select_Sprite(LV_Sprites.SelectedItems(0).Index, Me.spr_prev)
-            ' The list follows, and its handler makes this sprite the current one for Apply and
-            ' Export BMP.
+            ' The list follows, and its handler shows this sprite and makes it the current one for
+            ' Apply and Export BMP.
             LB_Sprites.SelectedIndex = LV_Sprites.SelectedItems(0).Index
         End If
     End Sub

@@ -226,15 +226,12 @@ Public Class cSpriteShtMgr
         Return PalReturn
     End Function
     Public Sub SaveChangesToSprite()
-        ' Nothing is selected yet.
-        If CurrentSprite.PixelInf Is Nothing Then Exit Sub
-        ' CurrentSprite shares its PixelInf array with the sprite it was copied from.
+        ' CurrentSprite shares its PixelInf array with the sprite it was copied from; before any
+        ' choice it is 0 by 0.
         For x = 0 To CurrentSprite.Width - 1
             For y = 0 To CurrentSprite.Height - 1
                 CurrentSprite.PixelInf(x, y) = GetPalIndexFromColor(Form1.AnimEdtor(x, y).Pic.BackColor)
             Next
         Next
-        Dim index = Array.FindIndex(Sprite, Function(s) s.PixelInf Is CurrentSprite.PixelInf)
-        If index <> -1 Then Form1.spr_prev.BackgroundImage = LoadSprite2(index)
     End Sub
 End Class

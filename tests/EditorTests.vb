@@ -17,6 +17,7 @@ Public Class EditorTests
         form.TC1.SelectedIndex = 0
         ' Apply with nothing selected does nothing.
         form.SprMgr.CurrentSprite = Nothing
+        form.LB_Sprites.SelectedIndex = -1
         Dim before = form.spr_prev.BackgroundImage
         form.C_ApplyChanges.PerformClick()
         Assert.Same(before, form.spr_prev.BackgroundImage)
