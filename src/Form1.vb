@@ -34,7 +34,7 @@ Public Class Form1
 
     End Sub
     Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
-        OFD.ShowDialog()
+        If OFD.ShowDialog() <> DialogResult.OK Then Exit Sub
         If OFD.FileName <> "" Then SprMgr.LoadSprSht(OFD.FileName)
     End Sub
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LB_Sprites.SelectedIndexChanged

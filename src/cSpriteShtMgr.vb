@@ -36,7 +36,8 @@ Public Class cSpriteShtMgr
         Dim mystr As New FileStream(fn, FileMode.Open)
         Dim MyBr As New BinaryReader(mystr)
         Dim dat As Integer = MyBr.ReadInt32
-        ' The working panel stays visible until LoadSprites hides it when decoding ends.
+        ' The working panel stays visible until LoadSprites hides it when decoding ends, or a
+        ' refusal below hides it.
         Form1.GB_Working.Visible = True
         If dat = 1111905104 Then
             Dim count As Short = MyBr.ReadInt16 'How many sprites we got?
@@ -72,6 +73,9 @@ Public Class cSpriteShtMgr
             GUIListLoaded = False
             ReloadSprShtList()
         Else
+            MyBr.Close()
+            mystr.Close()
+            Form1.GB_Working.Visible = False
             MsgBox("I'm sorry, Dave, I'm afraid I can't do that.")
         End If
     End Sub
@@ -117,14 +121,17 @@ Public Class cSpriteShtMgr
             Dim p1 As New FileStream(Application.StartupPath + "\pal.dat", FileMode.Open)
             Dim mybr As New BinaryReader(p1)
             ' Each palette entry is 4 bytes; the fourth is read and ignored, 1024 bytes in all.
-            For i = 0 To 255
-                MyPal(i).Red = mybr.ReadByte
-                MyPal(i).Green = mybr.ReadByte
-                MyPal(i).Blue = mybr.ReadByte
-                Dim inv = mybr.ReadByte
-            Next
-            mybr.Close()
-            p1.Close()
+            Try
+                For i = 0 To 255
+                    MyPal(i).Red = mybr.ReadByte
+                    MyPal(i).Green = mybr.ReadByte
+                    MyPal(i).Blue = mybr.ReadByte
+                    Dim inv = mybr.ReadByte
+                Next
+            Finally
+                mybr.Close()
+                p1.Close()
+            End Try
             Dim c = 0
             ' Palette entry c = y * 16 + x, so row 1 starts at entry 16.
             For y = 0 To 15
@@ -137,7 +144,7 @@ Public Class cSpriteShtMgr
     End Sub
     Public Sub LoadSprites()
         Dim mystr As New FileStream(LoadedFN, FileMode.Open)
-        Dim mybr As BinaryReader
+        Dim mybr As New BinaryReader(mystr)
         For i = 0 To ImgCount - 1
             ' A bad header entry becomes 0 by 0, so nothing is read for it.
             If Sprite(i).Width < 0 OrElse Sprite(i).Height < 0 OrElse Sprite(i).Offset < 0 OrElse Sprite(i).Offset > mystr.Length Then
@@ -195,7 +202,8 @@ Public Class cSpriteShtMgr
     Public Sub Select_Sprite(ByVal index As Integer, ByVal topb As PictureBox)
         Form1.Set_Animator_Width(Sprite(index).Width - 1, Sprite(index).Height - 1)
 
-        BIP = New Bitmap(Sprite(index).Width, Sprite(index).Height)
+        ' As in LoadSprite2, an empty sprite gets a 1 by 1 image.
+        If Sprite(index).Width = 0 Or Sprite(index).Height = 0 Then BIP = New Bitmap(1, 1) Else BIP = New Bitmap(Sprite(index).Width, Sprite(index).Height)
         For x = 0 To Sprite(index).Width - 1
             For y = 0 To Sprite(index).Height - 1
                 Dim tmp As Byte

@@ -30,6 +30,22 @@ Public Class JobTests
             Next
         Next
         Assert.False(form.GB_Working.Visible)
+        ' A sheet of no sprites opens empty.
+        Dim empty = WriteSheet()
+        form.SprMgr.LoadSprSht(empty)
+        Assert.Equal(0, form.LB_Sprites.Items.Count)
+        Assert.False(form.GB_Working.Visible)
+        File.Open(empty, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+    End Sub
+
+    <Fact>
+    Sub OpenCancelledKeepsTheOpenSheet()
+        Dim form = MainForm()
+        form.SprMgr.LoadSprSht(WriteSheet(Pattern))
+        ' The dialog still holds the name chosen at an earlier open.
+        form.OFD.FileName = WriteSheet(Pattern, Pattern)
+        Assert.Equal(1, CloseDialogs(Sub() form.OpenToolStripMenuItem.PerformClick()))
+        Assert.Equal(1, form.LB_Sprites.Items.Count)
     End Sub
 
     <Fact>
@@ -43,6 +59,8 @@ Public Class JobTests
         For Each bad In {noMagic, shortHeader}
             Assert.Equal(1, CloseDialogs(Sub() form.SprMgr.LoadSprSht(bad)))
             Assert.Equal(1, form.LB_Sprites.Items.Count)
+            Assert.False(form.GB_Working.Visible)
+            File.Open(bad, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
         Next
     End Sub
 
@@ -59,6 +77,11 @@ Public Class JobTests
             Next
         Next
         Assert.StartsWith("Width: 9" & vbNewLine & "Height: 4" & vbNewLine & "Offset: ", form.t_spriteInf.Text)
+        ' A sprite of no width shows as an empty 1 by 1 image.
+        form.SprMgr.LoadSprSht(WriteSheet(MakeSprite(0, 3, Function(x, y) 0)))
+        form.LB_Sprites.SelectedIndex = 0
+        Assert.Equal(New Size(1, 1), form.spr_prev.BackgroundImage.Size)
+        Assert.StartsWith("Width: 0" & vbNewLine & "Height: 3", form.t_spriteInf.Text)
     End Sub
 
     <Fact>
