@@ -154,29 +154,29 @@ Public Class cSpriteShtMgr
             ' VB upper bounds are inclusive, so the array is (Width + 1) by (Height + 1).
             ReDim Sprite(i).PixelInf(Sprite(i).Width, Sprite(i).Height)
             mybr = New BinaryReader(mystr)
-            Dim Cry As Byte
+            Dim curByte As Byte
             Dim posY As Integer = 0
             Dim posX As Integer = 0
-            Dim skip As Integer = 0
+            Dim runLeft As Integer = 0
             If Sprite(i).Height > 0 Then mystr.Position = Sprite(i).Offset
             While posY < Sprite(i).Height AndAlso mystr.Position < mystr.Length
-                Cry = mybr.ReadByte
-                If skip = 0 Then
+                curByte = mybr.ReadByte
+                If runLeft = 0 Then
                     ' Below 128 starts a run of that many pixel bytes; 0 ends the row.
-                    If Cry < 128 Then
-                        skip = Cry
-                        If skip = 0 Then
+                    If curByte < 128 Then
+                        runLeft = curByte
+                        If runLeft = 0 Then
                             posX = 0 : posY += 1
                         End If
                     Else
-                        ' 128 or more skips 256 - Cry pixels, e.g. 240 skips 16.
-                        posX += (255 - Cry) + 1
+                        ' 128 or more skips 256 - curByte pixels, e.g. 240 skips 16.
+                        posX += 256 - curByte
                     End If
                 Else
-                    skip -= 1
+                    runLeft -= 1
                     ' Pixels past the width are read but dropped.
                     If posX < Sprite(i).Width And posY < Sprite(i).Height Then
-                        Sprite(i).PixelInf(posX, posY) = Cry
+                        Sprite(i).PixelInf(posX, posY) = curByte
                     End If
                     posX += 1
                 End If
