@@ -153,7 +153,6 @@ Public Class cSpriteShtMgr
             End If
             ' VB upper bounds are inclusive, so the array is (Width + 1) by (Height + 1).
             ReDim Sprite(i).PixelInf(Sprite(i).Width, Sprite(i).Height)
-            mybr = New BinaryReader(mystr)
             Dim curByte As Byte
             Dim posY As Integer = 0
             Dim posX As Integer = 0
