@@ -37,7 +37,7 @@ Public Class Form1
         If OFD.ShowDialog() <> DialogResult.OK Then Exit Sub
         If OFD.FileName <> "" Then SprMgr.LoadSprSht(OFD.FileName)
     End Sub
-    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LB_Sprites.SelectedIndexChanged
+    Private Sub LB_Sprites_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LB_Sprites.SelectedIndexChanged
         ' SelectedIndex is -1 when the selection is cleared, and that would index outside Sprite.
         If LB_Sprites.SelectedIndex <> -1 Then
             ClearAnimEdtor()
