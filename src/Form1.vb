@@ -84,7 +84,7 @@ Public Class Form1
             Next
         Next
     End Sub
-    Sub Set_Animator_Width(ByVal w As Integer, ByVal h As Integer)
+    Sub Set_Animator_Size(ByVal w As Integer, ByVal h As Integer)
         For x = 0 To 63
             For y = 0 To 63
                 ' Every cell is reset first, so cells blacked out by an earlier, smaller size come

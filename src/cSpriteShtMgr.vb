@@ -199,7 +199,7 @@ Public Class cSpriteShtMgr
         Return BIP
     End Function
     Public Sub Select_Sprite(ByVal index As Integer, ByVal topb As PictureBox)
-        Form1.Set_Animator_Width(Sprite(index).Width - 1, Sprite(index).Height - 1)
+        Form1.Set_Animator_Size(Sprite(index).Width - 1, Sprite(index).Height - 1)
 
         ' As in LoadSprite2, an empty sprite gets a 1 by 1 image.
         If Sprite(index).Width = 0 Or Sprite(index).Height = 0 Then BIP = New Bitmap(1, 1) Else BIP = New Bitmap(Sprite(index).Width, Sprite(index).Height)
