@@ -88,8 +88,7 @@ Public Class cSpriteShtMgr
         WBw.Write(1111905104)
         ' ImgCount is a Short, so this writes 2 bytes, matching ReadInt16 on load.
         WBw.Write(ImgCount)
-        Dim InvalByte as short = 0
-        WBw.Write(InvalByte)
+        WBw.Write(0S)
         For i = 0 To ImgCount - 1
             WBw.Write(Sprite(i).Width)
             WBw.Write(Sprite(i).Height)
