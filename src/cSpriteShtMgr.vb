@@ -190,9 +190,9 @@ Public Class cSpriteShtMgr
         BIP = New Bitmap(Sprite(index).Width, Sprite(index).Height)
         For x = 0 To Sprite(index).Width - 1
             For y = 0 To Sprite(index).Height - 1
-                Dim tmp As Byte
-                tmp = Sprite(index).PixelInf(x, y)
-                BIP.SetPixel(x, y, Color.FromArgb(255, MyPal(tmp).Red, MyPal(tmp).Green, MyPal(tmp).Blue))
+                Dim palIndex As Byte
+                palIndex = Sprite(index).PixelInf(x, y)
+                BIP.SetPixel(x, y, Color.FromArgb(255, MyPal(palIndex).Red, MyPal(palIndex).Green, MyPal(palIndex).Blue))
             Next
         Next
         Return BIP
@@ -204,13 +204,13 @@ Public Class cSpriteShtMgr
         If Sprite(index).Width = 0 Or Sprite(index).Height = 0 Then BIP = New Bitmap(1, 1) Else BIP = New Bitmap(Sprite(index).Width, Sprite(index).Height)
         For x = 0 To Sprite(index).Width - 1
             For y = 0 To Sprite(index).Height - 1
-                Dim tmp As Byte
-                tmp = Sprite(index).PixelInf(x, y)
-                BIP.SetPixel(x, y, Color.FromArgb(255, MyPal(tmp).Red, MyPal(tmp).Green, MyPal(tmp).Blue))
-                Form1.AnimEdtor(x, y).Pic.BackColor = Color.FromArgb(255, MyPal(tmp).Red, MyPal(tmp).Green, MyPal(tmp).Blue)
+                Dim palIndex As Byte
+                palIndex = Sprite(index).PixelInf(x, y)
+                BIP.SetPixel(x, y, Color.FromArgb(255, MyPal(palIndex).Red, MyPal(palIndex).Green, MyPal(palIndex).Blue))
+                Form1.AnimEdtor(x, y).Pic.BackColor = Color.FromArgb(255, MyPal(palIndex).Red, MyPal(palIndex).Green, MyPal(palIndex).Blue)
                 ' This colour shows as white in the editor grid only; the bitmap keeps the palette
                 ' colour.
-                If MyPal(tmp).Red = 13 And MyPal(tmp).Green = 15 And MyPal(tmp).Blue = 6 Then Form1.AnimEdtor(x, y).Pic.BackColor = Color.White
+                If MyPal(palIndex).Red = 13 And MyPal(palIndex).Green = 15 And MyPal(palIndex).Blue = 6 Then Form1.AnimEdtor(x, y).Pic.BackColor = Color.White
             Next
         Next
         topb.BackgroundImage = BIP
